@@ -1,18 +1,14 @@
 Imports System.Net
 
-' Runs Form6 in a temporary folder holding "c:" against pages that an HttpListener serves on
-' 127.0.0.1.
+' Runs Form6 against pages that an HttpListener serves on 127.0.0.1.
 Public Class Form6Tests
-    Implements IDisposable
+    Inherits InCFolder
 
-    ReadOnly folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     ReadOnly listener As New HttpListener
     ReadOnly site As String
     ReadOnly files As New Dictionary(Of String, Byte())
 
     Sub New()
-        Directory.CreateDirectory(Path.Combine(folder, "c:"))
-        Environment.CurrentDirectory = folder
         Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
         probe.Start()
         site = "http://127.0.0.1:" & CType(probe.LocalEndpoint, IPEndPoint).Port & "/"
@@ -102,9 +98,8 @@ Public Class Form6Tests
         form.Close()
     End Sub
 
-    Sub Dispose() Implements IDisposable.Dispose
+    Overrides Sub Dispose()
         listener.Close()
-        Environment.CurrentDirectory = Path.GetTempPath()
-        Directory.Delete(folder, True)
+        MyBase.Dispose()
     End Sub
 End Class

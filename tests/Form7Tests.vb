@@ -1,16 +1,13 @@
 Imports System.Data.OleDb
 Imports System.Reflection
 
-' Runs Form7 in a temporary folder holding "c:", on a database made from src/dthai97.sql.
+' Runs Form7 on a database made from src/dthai97.sql.
 Public Class Form7Tests
-    Implements IDisposable
+    Inherits InCFolder
 
-    ReadOnly folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     ReadOnly form As New Form7
 
     Sub New()
-        Directory.CreateDirectory(Path.Combine(folder, "c:"))
-        Environment.CurrentDirectory = folder
         Run(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "dthai97.sql")))
         Run("insert into tbthai values(?,?,?)", 1, "Somchai", 1000)
         Run("insert into tbthai values(?,?,?)", 2, "Malee", 250)
@@ -99,9 +96,8 @@ Public Class Form7Tests
         Assert.Equal("1,Somchai,1000" & vbLf & "2,Malee,250" & vbLf, ClickThroughMessage(form.Button5))
     End Sub
 
-    Sub Dispose() Implements IDisposable.Dispose
+    Overrides Sub Dispose()
         form.Close()
-        Environment.CurrentDirectory = Path.GetTempPath()
-        Directory.Delete(folder, True)
+        MyBase.Dispose()
     End Sub
 End Class
