@@ -30,16 +30,19 @@ Public Class Form6
         Dim flagimg As Byte = 0
         Dim namefile As String = "c://getimg" & Format(i, "0000") & "." & last3
         fw = New FileStream(namefile, FileMode.Create, FileAccess.Write)
-        Do
-            dataLen = webstream.Read(data, 0, 1000)
-            If dataLen = 0 Then
-                Exit Do
-            End If
-            fw.Write(data, 0, dataLen)
-            flagimg = 1
-        Loop
-        resp.Close()
-        fw.Close()
+        Try
+            Do
+                dataLen = webstream.Read(data, 0, 1000)
+                If dataLen = 0 Then
+                    Exit Do
+                End If
+                fw.Write(data, 0, dataLen)
+                flagimg = 1
+            Loop
+        Finally
+            resp.Close()
+            fw.Close()
+        End Try
         cntimg.Refresh()
         ' A response with no bytes leaves no empty file behind.
         If flagimg = 0 Then
@@ -80,10 +83,11 @@ Public Class Form6
                     End If
                     If s(0).Length > 7 And (last3 = "jpg" Or last3 = "gif") Then
                         fite = s(0)
-                        ' When the address ends in "/", src values are treated as relative and
-                        ' prefixed.
+                        ' When the address ends in "/", src values are resolved against it, so relative
+                        ' ones are prefixed and absolute or root-relative ones keep their own host.
                         If TextBox1.Text.Substring(TextBox1.Text.Length - 1, 1) = "/" Then
-                            fite = TextBox1.Text + s(0)
+                            Dim resolved As Uri = Nothing
+                            fite = If(Uri.TryCreate(New Uri(TextBox1.Text), s(0), resolved), resolved.ToString, TextBox1.Text + s(0))
                         End If
                         Try
                             ' Hashtable.Add throws on a duplicate key, so repeated addresses are
@@ -103,6 +107,7 @@ Public Class Form6
         End If
         '=========================
         Dim entry As Object
+        Me.TextBox2.Text = ""
         For Each entry In tblist
             Me.TextBox2.Text &= entry.key & vbCr & vbLf
         Next

@@ -64,6 +64,10 @@ Public Class Form6Tests
             Assert.Equal("getimg000" & (n + 1) & name.Substring(name.Length - 4), Path.GetFileName(saved(n)))
             Assert.Equal(files("/" & name), File.ReadAllBytes(saved(n)))
         Next
+        ' A second press lists and saves the same three again, not the first press's lines too.
+        form.Button1.PerformClick()
+        Assert.Equal(listed, form.TextBox2.Text.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries))
+        Assert.Equal(2, Directory.GetFiles("c:", "getimg*").Length)
         form.Close()
     End Sub
 
