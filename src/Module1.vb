@@ -16,7 +16,7 @@ Module Module1
         tc = Len(text1)
         For mc = 1 To tc
             If Mid(text1, mc, 1) = "." Then
-                text3 = Right(text1, tc - mc)
+                text3 = Right(text1, tc - mc).PadRight(2, "0")
                 text4 = Left(text1, mc - 1)
                 Exit For
             Else

@@ -3,6 +3,7 @@ Public Class Module1Tests
     <Fact>
     Sub NumtotextSpellsBahtAndSatang()
         Assert.Equal("หนึ่งพันสองร้อยสามสิบสี่บาทห้าสิบสตางค์", norralor.Module1.numtotext("1234.50"))
+        Assert.Equal("หนึ่งบาทห้าสิบสตางค์", norralor.Module1.numtotext("1.5"))
     End Sub
 
     <Fact>
