@@ -38,8 +38,11 @@ Public Class Form7
     cm.Parameters.AddWithValue("@fname", TextBox2.Text)
     cm.Parameters.AddWithValue("@fsalary", TextBox3.Text)
     cn.Open()
-    dr = cm.ExecuteReader
-    cn.Close()
+    Try
+      dr = cm.ExecuteReader
+    Finally
+      cn.Close()
+    End Try
     read_mdb()
   End Sub
 
@@ -48,8 +51,11 @@ Public Class Form7
     cm = New OleDbCommand(strsql, cn)
     cm.Parameters.AddWithValue("@fid", TextBox1.Text)
     cn.Open()
-    dr = cm.ExecuteReader
-    cn.Close()
+    Try
+      dr = cm.ExecuteReader
+    Finally
+      cn.Close()
+    End Try
     read_mdb()
   End Sub
 
@@ -65,8 +71,11 @@ Public Class Form7
     ' the order of the ? marks.
     cm.Parameters.AddWithValue("@fid", TextBox1.Text)
     cn.Open()
-    cm.ExecuteReader()
-    cn.Close()
+    Try
+      cm.ExecuteReader()
+    Finally
+      cn.Close()
+    End Try
     read_mdb()
   End Sub
 

@@ -92,6 +92,21 @@ Public Class Form7Tests
     End Sub
 
     <Fact>
+    Sub FailedInsertOrUpdateLeavesTheFormWorking()
+        form.TextBox1.Text = "1"
+        form.TextBox2.Text = "Somsri"
+        form.TextBox3.Text = "500"
+        Assert.ThrowsAny(Of Exception)(Function() ClickThroughMessage(form.Button2))
+        form.Button3.PerformClick()
+        Assert.Equal({"2,Malee,250"}, Listed())
+        form.TextBox1.Text = "2"
+        form.TextBox3.Text = "many"
+        Assert.ThrowsAny(Of Exception)(Sub() form.Button4.PerformClick())
+        form.Button3.PerformClick()
+        Assert.Empty(Listed())
+    End Sub
+
+    <Fact>
     Sub Button5ShowsEveryRow()
         Assert.Equal("1,Somchai,1000" & vbLf & "2,Malee,250" & vbLf, ClickThroughMessage(form.Button5))
     End Sub
