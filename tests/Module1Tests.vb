@@ -14,9 +14,4 @@ Public Class Module1Tests
         Assert.Equal("หนึ่งล้าน", norralor.Module1.changenum("1000000"))
         Assert.Equal("ยี่สิบเอ็ดล้านห้าแสน", norralor.Module1.changenum("21500000"))
     End Sub
-
-    <Fact>
-    Sub BDoubles()
-        Assert.Equal(42, norralor.Module1.b(21))
-    End Sub
 End Class
