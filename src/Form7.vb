@@ -15,8 +15,8 @@ Public Class Form7
   Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
     Dim a() As String
     Dim s As String
-    If ListBox1.SelectedIndex.ToString <> -1 Then
-      s = ListBox1.Items.Item(ListBox1.SelectedIndex.ToString)
+    If ListBox1.SelectedIndex <> -1 Then
+      s = ListBox1.Items.Item(ListBox1.SelectedIndex)
       a = Split(s, ",")
       TextBox1.Text = a(0)
       TextBox2.Text = a(1)
