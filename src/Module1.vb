@@ -1,9 +1,9 @@
 Module Module1
-    Sub a()
-        MsgBox(b(2))
+    Sub showtwiceoftwo()
+        MsgBox(twice(2))
     End Sub
-    Function b(ByVal c As Integer) As Integer
-        Return c * 2
+    Function twice(ByVal num As Integer) As Integer
+        Return num * 2
     End Function
 
     Function numtotext(ByVal text1 As String) As String
