@@ -54,9 +54,9 @@ Public Class Form6
         Dim myFile As String = "c://tmp.txt"
         Dim s() As String
         Dim s1() As String
-        Dim incol, fite, last3 As String
-        Dim cnt As Double
-        fite = ""
+        Dim incol, urlimg, last3 As String
+        Dim stepimg As Double
+        urlimg = ""
         cntimg.Text = 0
         ' DownloadFile will not overwrite an existing file, so the old copy is removed first.
         If My.Computer.FileSystem.FileExists(myFile) Then
@@ -82,17 +82,17 @@ Public Class Form6
                         last3 = s(0).Substring(s(0).Length - 3, 3)
                     End If
                     If s(0).Length > 7 And (last3 = "jpg" Or last3 = "gif") Then
-                        fite = s(0)
+                        urlimg = s(0)
                         ' When the address ends in "/", src values are resolved against it, so relative
                         ' ones are prefixed and absolute or root-relative ones keep their own host.
                         If TextBox1.Text.Substring(TextBox1.Text.Length - 1, 1) = "/" Then
                             Dim resolved As Uri = Nothing
-                            fite = If(Uri.TryCreate(New Uri(TextBox1.Text), s(0), resolved), resolved.ToString, TextBox1.Text + s(0))
+                            urlimg = If(Uri.TryCreate(New Uri(TextBox1.Text), s(0), resolved), resolved.ToString, TextBox1.Text + s(0))
                         End If
                         Try
                             ' Hashtable.Add throws on a duplicate key, so repeated addresses are
                             ' skipped and cntimg counts unique ones.
-                            tblist.Add(fite, "")
+                            tblist.Add(urlimg, "")
                             cntimg.Text = cntimg.Text + 1
                         Catch ex As Exception                            
                             Continue For
@@ -114,7 +114,7 @@ Public Class Form6
         s = Split(Me.TextBox2.Text, vbNewLine)
         i = 0
         ' Progress step per image, e.g. 8 images give 12.5.
-        cnt = 100 / cntimg.Text
+        stepimg = 100 / cntimg.Text
         ProgressBar1.Value = 1
         For Each r In s            
             last3 = ""
@@ -124,8 +124,8 @@ Public Class Form6
             If last3 = "jpg" Or last3 = "gif" Then
                 loadimage(r, last3)
                 ' Keeps Value below the bar's maximum of 100.
-                If ProgressBar1.Value + cnt < 100 Then
-                    ProgressBar1.Value += cnt
+                If ProgressBar1.Value + stepimg < 100 Then
+                    ProgressBar1.Value += stepimg
                 End If
             End If
         Next
