@@ -114,7 +114,7 @@ Public Class Form6
         s = Split(Me.TextBox2.Text, vbNewLine)
         i = 0
         ' Progress step per image, e.g. 8 images give 12.5.
-        stepimg = 100 / cntimg.Text
+        stepimg = ProgressBar1.Maximum / cntimg.Text
         ProgressBar1.Value = 1
         For Each r In s            
             last3 = ""
@@ -123,8 +123,8 @@ Public Class Form6
             End If
             If last3 = "jpg" Or last3 = "gif" Then
                 loadimage(r, last3)
-                ' Keeps Value below the bar's maximum of 100.
-                If ProgressBar1.Value + stepimg < 100 Then
+                ' Keeps Value below the bar's maximum.
+                If ProgressBar1.Value + stepimg < ProgressBar1.Maximum Then
                     ProgressBar1.Value += stepimg
                 End If
             End If
